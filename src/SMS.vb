@@ -1,0 +1,64 @@
+Option Explicit On
+Option Strict On
+Imports Microsoft.WindowsMobile.PocketOutlook
+Imports System.IO
+Imports System.Threading
+
+Public Class SMS
+    Public Msg As String
+    Public PhoneNumber As String
+    Public SentToNameAndNumber As String
+    Public SentNamLog As String
+    Public SentDateTime As String
+    Public KeyLen As String
+    Public MyMessage As Microsoft.WindowsMobile.PocketOutlook.SmsMessage
+    Public Event ThreadComplete(ByVal SentToNameAndNumber1 As String, ByVal errFlag1 As Boolean)
+
+
+    Public Sub SendMsgThread()
+        Dim errFlag As Boolean = False
+        Dim i As Integer
+        Dim MySMS As SmsMessage
+        Dim SMSLogWriter As StreamWriter = Nothing
+        Dim SMSLogFlag As Boolean = False
+
+        MySMS = New SmsMessage(PhoneNumber, Msg)
+        MySMS.Send()
+        'Allowing message to begin sending over air
+        Thread.Sleep(500)
+
+        Dim CreatedLog As Boolean = False
+        While CreatedLog = False
+            Try
+                If File.Exists(SentNamLog) Then
+                    SMSLogWriter = File.AppendText(SentNamLog)
+                Else
+                    SMSLogWriter = File.CreateText(SentNamLog)
+                End If
+                SMSLogFlag = True
+                ' KeyLen sets the date column width, so it must be integer text; "20" gives
+                ' "{0,20:s}{1,50:S}", right-aligning the date in 20 characters and the name in 50.
+                SMSLogWriter.WriteLine("{0," & KeyLen & ":s}{1,50:S}", SentDateTime, SentToNameAndNumber)
+                CreatedLog = True
+            Catch
+                i = i + 1
+                ' Failures are retried at once with no pause; after 501 failed attempts the log
+                ' line is dropped.
+                If i > 500 Then
+                    CreatedLog = True
+                Else
+                    CreatedLog = False
+                End If
+            End Try
+        End While
+        Try
+            ' This is inside a Try because the writer is still Nothing when every attempt failed.
+            SMSLogWriter.Close()
+            SMSLogFlag = False
+        Catch
+        End Try
+
+        RaiseEvent ThreadComplete(SentToNameAndNumber, errFlag)
+    End Sub
+
+End Class
