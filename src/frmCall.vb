@@ -54,7 +54,7 @@ Public Class frmCall
         cmdCall.BackColor = pBLU
         cmdCall.ForeColor = pBLK
         cmdClose.BackColor = pBLU
-        cmdCall.ForeColor = pBLK
+        cmdClose.ForeColor = pBLK
 
         Panel1.BackColor = pBLK
         Panel1.ForeColor = pWHT
