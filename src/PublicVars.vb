@@ -193,9 +193,8 @@ Module PublicVars
             If Not File.Exists(vFile) Then
                 File.WriteAllBytes(vFile, CType(My.Resources.ResourceManager.GetObject("s" & index), Byte()))
             End If
-            Using vPlayer As New System.Media.SoundPlayer(vFile)
-                vPlayer.PlaySync()
-            End Using
+            Dim vPlayer As New System.Media.SoundPlayer(vFile)
+            vPlayer.Play()
         Catch
         End Try
     End Sub

@@ -30,11 +30,8 @@ Public Class SMS
         Dim CreatedLog As Boolean = False
         While CreatedLog = False
             Try
-                If File.Exists(SentNamLog) Then
-                    SMSLogWriter = File.AppendText(SentNamLog)
-                Else
-                    SMSLogWriter = File.CreateText(SentNamLog)
-                End If
+                ' AppendText creates a missing log; creating it apart let a second thread empty it.
+                SMSLogWriter = File.AppendText(SentNamLog)
                 SMSLogFlag = True
                 ' KeyLen sets the date column width, so it must be integer text; "20" gives
                 ' "{0,20:s}{1,50:S}", right-aligning the date in 20 characters and the name in 50.
@@ -42,8 +39,9 @@ Public Class SMS
                 CreatedLog = True
             Catch
                 i = i + 1
-                ' Failures are retried at once with no pause; after 501 failed attempts the log
-                ' line is dropped.
+                ' Another text's thread may hold the log, so each retry waits a moment; after 501
+                ' failed attempts the log line is dropped.
+                Thread.Sleep(10)
                 If i > 500 Then
                     CreatedLog = True
                 Else
