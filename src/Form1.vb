@@ -8,6 +8,7 @@ Public Class Form1
     Private WithEvents mInterceptor As MessageInterceptor
     ''' <summary>Received texts waiting for their pop-up: key, received, sender, body.</summary>
     Private mIncoming As New Queue
+    ''' <summary>Key of the last text saved in the inbox file; each new one is larger.</summary>
     Private mLastKey As Long
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
