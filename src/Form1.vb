@@ -177,6 +177,7 @@ Public Class Form1
         Dim vMessage As String = pCleanMessage(txtMessage.Text)
         If Len(Trim(vMessage)) = 0 Or lstContacts.SelectedIndices.Count = 0 Then Exit Sub
         Dim vSentDate As String = Format(Now, "MM/dd/yy HH:mm:ss")
+        Dim vNamesLog As String = Replace(pInboxFilename, "mmInbox.txt", "mmSentN.txt")
 
         For Each i As Integer In lstContacts.SelectedIndices
             Dim vSMS As New SMS
@@ -184,7 +185,7 @@ Public Class Form1
             vSMS.Msg = vMessage
             vSMS.SentToNameAndNumber = pGetOutlookNameAndNumber(mNumbers(i))
             If Len(vSMS.SentToNameAndNumber) = 0 Then vSMS.SentToNameAndNumber = mNumbers(i)
-            vSMS.SentNamLog = Replace(pInboxFilename, "mmInbox.txt", "mmSentN.txt")
+            vSMS.SentNamLog = vNamesLog
             vSMS.KeyLen = "17"
             vSMS.SentDateTime = vSentDate
             AddHandler vSMS.ThreadComplete, AddressOf SMS_ThreadComplete
