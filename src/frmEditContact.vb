@@ -96,7 +96,8 @@ Public Class frmEditContact
         Dim bolError As Boolean = False
         Dim fileas As String
 
-        objProspect = New Contact
+        ' An existing contact is changed itself, so the fields the form does not show are kept.
+        If mItemID > -1 Then objProspect = myOutlookSession.Contacts.Items(mItemID) Else objProspect = New Contact
 
         fileas = ""
         objProspect.FirstName = Trim(txtFirstName.Text)
@@ -130,25 +131,19 @@ Public Class frmEditContact
         End If
 
         If Len(fileas) > 0 Then
+            mFileAs = fileas
+            objProspect.FileAs = mFileAs
             ' The form title doubles as the mode flag set in Load, so changing either title text
             ' breaks this branch.
             Select Case Me.Text
                 'This Section is for a New Contact
                 Case "New Contact"
-
+                    myOutlookSession.Contacts.Items.Add(objProspect)
                     'This Section is for Editing an Existing Contact
                 Case "Existing Contact"
-                    With myOutlookSession
-                        ' An edit is saved as delete plus add, so the contact gets a new position
-                        ' and mItemID no longer points to it; the form closes after a successful
-                        ' save.
-                        .Contacts.Items(mItemID).Delete()
-                    End With
+                    ' The edit is saved in place, so the contact keeps its position mItemID.
+                    objProspect.Update()
             End Select
-
-            mFileAs = fileas
-            objProspect.FileAs = mFileAs
-            myOutlookSession.Contacts.Items.Add(objProspect) 'Save Both New and Edit Here
         End If
 L0:
         If Not bolError Then

@@ -74,6 +74,8 @@ Public Class Form1Tests
         Assert.Equal("Contact Saved As:" & vbCrLf & "Jones, Ann", Answer())
         Wait(Function() Listed(f).Contains("Jones, Ann"), "the list to show the change")
         Assert.Equal({"Doe, John", "Jones, Ann"}, Listed(f))
+        ' The contact is changed where it stands, not removed and added again at the end.
+        Assert.StartsWith("Jones, Ann" & vbTab & "Ann" & vbTab & "Jones" & vbTab & "(555) 123-4567", Lines(Device("contacts.txt"))(0))
         Clean()
     End Sub
 

@@ -17,7 +17,7 @@ Namespace Microsoft.WindowsMobile.PocketOutlook
     End Class
 
     ''' <summary>
-    ''' Read from contacts.txt when made; Add and Delete write the file again. One contact a line,
+    ''' Read from contacts.txt when made; Add and Update write the file again. One contact a line,
     ''' its fields split by tabs: FileAs, FirstName, LastName, MobileTelephoneNumber, CompanyName,
     ''' Nickname, Email1Address, Categories, Body (a line break in Body is written \n).
     ''' </summary>
@@ -52,12 +52,7 @@ Namespace Microsoft.WindowsMobile.PocketOutlook
             Save()
         End Sub
 
-        Friend Sub Remove(ByVal item As Contact)
-            mItems.Remove(item)
-            Save()
-        End Sub
-
-        Private Sub Save()
+        Friend Sub Save()
             File.WriteAllLines(Folder("contacts.txt"), mItems.ConvertAll(Function(c) Join(Array.ConvertAll(
                 {c.FileAs, c.FirstName, c.LastName, c.MobileTelephoneNumber, c.CompanyName, c.Nickname, c.Email1Address, c.Categories, c.Body},
                 Function(s) Replace(Replace(Replace(s & "", vbCrLf, "\n"), vbLf, "\n"), vbTab, " ")), vbTab)))
@@ -74,8 +69,8 @@ Namespace Microsoft.WindowsMobile.PocketOutlook
         Public FileAs, FirstName, LastName, CompanyName, MobileTelephoneNumber, Nickname, Body, Categories, Email1Address As String
         Friend Owner As ContactCollection
 
-        Public Sub Delete()
-            Owner.Remove(Me)
+        Public Sub Update()
+            Owner.Save()
         End Sub
 
         ''' <summary>The device's contact card: here a plain dialog with the contact's fields.</summary>
