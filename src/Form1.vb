@@ -199,7 +199,7 @@ Public Class Form1
     End Sub
 
     Private Sub SMS_ThreadComplete(ByVal SentToNameAndNumber1 As String, ByVal errFlag1 As Boolean)
-        Me.BeginInvoke(New MethodInvoker(Sub() lblStatus.Text = "Sent to " & SentToNameAndNumber1))
+        Me.BeginInvoke(New MethodInvoker(Sub() lblStatus.Text = IIf(errFlag1, "Not sent to ", "Sent to ") & SentToNameAndNumber1))
     End Sub
 #End Region
 

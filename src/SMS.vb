@@ -23,11 +23,16 @@ Public Class SMS
         Dim SMSLogFlag As Boolean = False
 
         MySMS = New SmsMessage(PhoneNumber, Msg)
-        MySMS.Send()
+        Try
+            MySMS.Send()
+        Catch
+            errFlag = True
+        End Try
         'Allowing message to begin sending over air
         Thread.Sleep(500)
 
-        Dim CreatedLog As Boolean = False
+        ' A text that was not sent is not logged; errFlag tells the caller.
+        Dim CreatedLog As Boolean = errFlag
         While CreatedLog = False
             Try
                 ' AppendText creates a missing log; creating it apart let a second thread empty it.

@@ -116,6 +116,13 @@ Public Class Form1Tests
         Assert.EndsWith("Hello there", Lines(Path.Combine(Folder, "mmSentM.txt"))(0))
         Assert.Contains(Lines(Path.Combine(Folder, "mmSentN.txt")), Function(l) l.EndsWith("Smith, Ann (5551234567)"))
         Wait(Function() Run(Function() f.lblStatus.Text).StartsWith("Sent to "), "Sent to")
+
+        ' A phone that cannot send: the failure is told and nothing more is logged.
+        IO.File.Delete(Device("sms-sent.txt"))
+        Directory.CreateDirectory(Device("sms-sent.txt"))
+        Run(Sub() f.cmdSend.PerformClick())
+        Wait(Function() Run(Function() f.lblStatus.Text).StartsWith("Not sent to "), "Not sent to")
+        Assert.Equal(2, Lines(Path.Combine(Folder, "mmSentN.txt")).Length)
         Clean()
     End Sub
 
