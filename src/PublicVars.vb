@@ -148,7 +148,7 @@ Module PublicVars
             f.cmbNamOrd.SelectedIndex = CInt(mPrefs(0))
             f.cmbSaveLoc.SelectedIndex = CInt(mPrefs(1))
             f.cmbPrefPersistence.SelectedIndex = CInt(mPrefs(2))
-            f.cmdPrefRecTexts.SelectedIndex = CInt(mPrefs(3))
+            f.cmbPrefRecTexts.SelectedIndex = CInt(mPrefs(3))
             f.cmbPrefNotify.SelectedIndex = CInt(mPrefs(4))
             f.cmbColors.SelectedIndex = CInt(mPrefs(5))
             f.cmbScrollBars.SelectedIndex = CInt(mPrefs(6))

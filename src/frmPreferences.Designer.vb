@@ -26,7 +26,7 @@ Partial Class frmPreferences
     Me.lblMessage = New System.Windows.Forms.Label
     Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
     Me.cmbSaveLoc = New System.Windows.Forms.ComboBox
-    Me.cmdPrefRecTexts = New System.Windows.Forms.ComboBox
+    Me.cmbPrefRecTexts = New System.Windows.Forms.ComboBox
     Me.cmbPrefPersistence = New System.Windows.Forms.ComboBox
     Me.cmbPrefNotify = New System.Windows.Forms.ComboBox
     Me.cmbColors = New System.Windows.Forms.ComboBox
@@ -85,16 +85,16 @@ Partial Class frmPreferences
     Me.cmbSaveLoc.TabIndex = 9
     Me.cmbSaveLoc.Tag = "BOX"
     '
-    'cmdPrefRecTexts
+    'cmbPrefRecTexts
     '
-    Me.cmdPrefRecTexts.DisplayMember = ";"
-    Me.cmdPrefRecTexts.Items.Add("Rec Texts to MoblMsg AND Device")
-    Me.cmdPrefRecTexts.Items.Add("Rec Texts ONLY to MoblMsg")
-    Me.cmdPrefRecTexts.Location = New System.Drawing.Point(3, 231)
-    Me.cmdPrefRecTexts.Name = "cmdPrefRecTexts"
-    Me.cmdPrefRecTexts.Size = New System.Drawing.Size(221, 22)
-    Me.cmdPrefRecTexts.TabIndex = 13
-    Me.cmdPrefRecTexts.Tag = "BOX"
+    Me.cmbPrefRecTexts.DisplayMember = ";"
+    Me.cmbPrefRecTexts.Items.Add("Rec Texts to MoblMsg AND Device")
+    Me.cmbPrefRecTexts.Items.Add("Rec Texts ONLY to MoblMsg")
+    Me.cmbPrefRecTexts.Location = New System.Drawing.Point(3, 231)
+    Me.cmbPrefRecTexts.Name = "cmbPrefRecTexts"
+    Me.cmbPrefRecTexts.Size = New System.Drawing.Size(221, 22)
+    Me.cmbPrefRecTexts.TabIndex = 13
+    Me.cmbPrefRecTexts.Tag = "BOX"
     '
     'cmbPrefPersistence
     '
@@ -219,7 +219,7 @@ Partial Class frmPreferences
     Me.Controls.Add(Me.cmbColors)
     Me.Controls.Add(Me.cmbPrefNotify)
     Me.Controls.Add(Me.cmbPrefPersistence)
-    Me.Controls.Add(Me.cmdPrefRecTexts)
+    Me.Controls.Add(Me.cmbPrefRecTexts)
     Me.Controls.Add(Me.cmbSaveLoc)
     Me.Controls.Add(Me.lblMessage)
     Me.Controls.Add(Me.cmdCancel)
@@ -239,7 +239,7 @@ End Sub
     Friend WithEvents lblMessage As System.Windows.Forms.Label
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents cmbSaveLoc As System.Windows.Forms.ComboBox
-    Friend WithEvents cmdPrefRecTexts As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPrefRecTexts As System.Windows.Forms.ComboBox
     Friend WithEvents cmbPrefPersistence As System.Windows.Forms.ComboBox
     Friend WithEvents cmbPrefNotify As System.Windows.Forms.ComboBox
     Friend WithEvents cmbColors As System.Windows.Forms.ComboBox

@@ -55,7 +55,7 @@ Public Class frmPreferences
         ' combo gives -1, which fits in Short.
         mPrefNamOrd = CInt(cmbNamOrd.SelectedIndex) 'name order
         mPrefSavLoc = CInt(cmbSaveLoc.SelectedIndex) 'save to location
-        mPrefRecTxt = CInt(cmdPrefRecTexts.SelectedIndex) 'receive texts
+        mPrefRecTxt = CInt(cmbPrefRecTexts.SelectedIndex) 'receive texts
         mPrefPersis = CInt(cmbPrefPersistence.SelectedIndex)
         mPrefNotify = CInt(cmbPrefNotify.SelectedIndex)
         mPrefColor = CInt(cmbColors.SelectedIndex)
@@ -228,8 +228,8 @@ GenSub:
     Private Sub cmbSaveLoc_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSaveLoc.SelectedValueChanged
         mPrefSavLoc = CInt(cmbSaveLoc.SelectedIndex)
     End Sub
-    Private Sub cmdPrefRecTexts_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrefRecTexts.SelectedValueChanged
-        mPrefRecTxt = CInt(cmdPrefRecTexts.SelectedIndex)
+    Private Sub cmbPrefRecTexts_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPrefRecTexts.SelectedValueChanged
+        mPrefRecTxt = CInt(cmbPrefRecTexts.SelectedIndex)
     End Sub
     Private Sub cmbPrefPersistence_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPrefPersistence.SelectedValueChanged
         mPrefPersis = CInt(cmbPrefPersistence.SelectedIndex)
