@@ -53,14 +53,14 @@ Public Class frmPreferences
 
         ' Snapshot after ReadPreferences so Save compares against what is shown. An unselected
         ' combo gives -1, which fits in Short.
-        mPrefNamOrd = CInt(cmbNamOrd.SelectedIndex) 'name order
-        mPrefSavLoc = CInt(cmbSaveLoc.SelectedIndex) 'save to location
-        mPrefRecTxt = CInt(cmbPrefRecTexts.SelectedIndex) 'receive texts
-        mPrefPersis = CInt(cmbPrefPersistence.SelectedIndex)
-        mPrefNotify = CInt(cmbPrefNotify.SelectedIndex)
-        mPrefColor = CInt(cmbColors.SelectedIndex)
-        mPrefScroll = CInt(cmbScrollBars.SelectedIndex)
-        mPrefSounds = CInt(cmbSounds.SelectedIndex)
+        mPrefNamOrd = cmbNamOrd.SelectedIndex 'name order
+        mPrefSavLoc = cmbSaveLoc.SelectedIndex 'save to location
+        mPrefRecTxt = cmbPrefRecTexts.SelectedIndex 'receive texts
+        mPrefPersis = cmbPrefPersistence.SelectedIndex
+        mPrefNotify = cmbPrefNotify.SelectedIndex
+        mPrefColor = cmbColors.SelectedIndex
+        mPrefScroll = cmbScrollBars.SelectedIndex
+        mPrefSounds = cmbSounds.SelectedIndex
 
         lblMessage.Text = ""
 
@@ -98,14 +98,14 @@ Public Class frmPreferences
 
         ' Compares the picked index with stored slot 6 before it is overwritten below. For
         ' example, a stored "0" and a pick of Show (1) gives True.
-        mNeedScrollWarning = CBool(mPrefScroll <> CDbl(GetPreference(6)))
+        mNeedScrollWarning = mPrefScroll <> CDbl(GetPreference(6))
 
         ' Slots 3 (receive texts), 2 (persistence) and 1 (save location) are the settings that
         ' need a restart. Or, not OrElse, so all three comparisons always run. These comparisons
         ' must happen before SetPreference overwrites the stored values.
-        mMustRestart = CBool(mPrefRecTxt <> CDbl(GetPreference(3))) Or _
-            CBool(mPrefPersis <> CDbl(GetPreference(2))) Or _
-            CBool(mPrefSavLoc <> CDbl(GetPreference(1)))
+        mMustRestart = mPrefRecTxt <> CDbl(GetPreference(3)) Or _
+            mPrefPersis <> CDbl(GetPreference(2)) Or _
+            mPrefSavLoc <> CDbl(GetPreference(1))
 
         If mMustRestart Then
             If MsgBox(GetWarning, _
@@ -226,25 +226,25 @@ GenSub:
 
     End Sub
     Private Sub cmbSaveLoc_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSaveLoc.SelectedValueChanged
-        mPrefSavLoc = CInt(cmbSaveLoc.SelectedIndex)
+        mPrefSavLoc = cmbSaveLoc.SelectedIndex
     End Sub
     Private Sub cmbPrefRecTexts_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPrefRecTexts.SelectedValueChanged
-        mPrefRecTxt = CInt(cmbPrefRecTexts.SelectedIndex)
+        mPrefRecTxt = cmbPrefRecTexts.SelectedIndex
     End Sub
     Private Sub cmbPrefPersistence_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPrefPersistence.SelectedValueChanged
-        mPrefPersis = CInt(cmbPrefPersistence.SelectedIndex)
+        mPrefPersis = cmbPrefPersistence.SelectedIndex
     End Sub
 
     Private Sub cmbPrefNotify_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPrefNotify.SelectedValueChanged
-        mPrefNotify = CInt(cmbPrefNotify.SelectedIndex)
+        mPrefNotify = cmbPrefNotify.SelectedIndex
     End Sub
 
     Private Sub cmbNamOrd_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNamOrd.SelectedValueChanged
-        mPrefNamOrd = CInt(cmbNamOrd.SelectedIndex)
+        mPrefNamOrd = cmbNamOrd.SelectedIndex
     End Sub
 
     Private Sub cmbColors_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbColors.SelectedValueChanged
-        mPrefColor = CInt(cmbColors.SelectedIndex)
+        mPrefColor = cmbColors.SelectedIndex
     End Sub
 
     Private Sub SetColors()
@@ -266,11 +266,11 @@ GenSub:
     End Function
 
     Private Sub cmbScrollBars_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbScrollBars.SelectedValueChanged
-        mPrefScroll = CInt(cmbScrollBars.SelectedIndex)
+        mPrefScroll = cmbScrollBars.SelectedIndex
     End Sub
 
     Private Sub cmbSounds_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSounds.SelectedValueChanged
-        mPrefSounds = CInt(cmbSounds.SelectedIndex)
+        mPrefSounds = cmbSounds.SelectedIndex
     End Sub
 
     Private Sub cmdPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPlay.Click
