@@ -39,11 +39,11 @@ Public Class frmEditContact
     Private Sub frmEditContact_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim blnFoundContact As Boolean = False
         Dim i As Int16
-        Dim mCleanPhone As String = pCleanPhoneNumber(mPhoneNumber)
+        Dim strCleanPhone As String = pCleanPhoneNumber(mPhoneNumber)
 
         myOutlookSession = New OutlookSession
         ' A blank or missing number skips the search and opens the form as a new contact.
-        If Len(Trim(mCleanPhone)) = 0 Then
+        If Len(Trim(strCleanPhone)) = 0 Then
             blnFoundContact = False
         Else
             Dim strContactPhone As String
@@ -52,7 +52,7 @@ Public Class frmEditContact
                     strContactPhone = pCleanPhoneNumber(myOutlookSession.Contacts.Items(i).MobileTelephoneNumber)
                     ' A stored number matches with or without a leading "1", so "5551234567" and
                     ' "15551234567" are treated as the same contact.
-                    If strContactPhone = mCleanPhone Or "1" & strContactPhone = mCleanPhone Or strContactPhone = "1" & mCleanPhone Then
+                    If strContactPhone = strCleanPhone Or "1" & strContactPhone = strCleanPhone Or strContactPhone = "1" & strCleanPhone Then
                         blnFoundContact = True
                         Exit For
                     End If
@@ -89,9 +89,9 @@ Public Class frmEditContact
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ' Any failure below jumps to L1, which reports it and resumes at L0 with bolError set, so
-        ' the form stays open and mRefresh is not set.
-        On Error GoTo L1
+        ' Any failure below jumps to ErrorHandler, which reports it and resumes at ErrorExit with
+        ' bolError set, so the form stays open and mRefresh is not set.
+        On Error GoTo ErrorHandler
         Dim objProspect As Contact
         Dim bolError As Boolean = False
         Dim fileas As String
@@ -145,7 +145,7 @@ Public Class frmEditContact
                     objProspect.Update()
             End Select
         End If
-L0:
+ErrorExit:
         If Not bolError Then
             mRefresh = True
             If Len(fileas) > 0 Then
@@ -154,10 +154,10 @@ L0:
             End If
         End If
         Exit Sub
-L1:
+ErrorHandler:
         bolError = True
         MsgBox("Contact Not Saved " & vbCrLf & Err.Description)
-        Resume L0
+        Resume ErrorExit
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
