@@ -215,8 +215,7 @@ ErrorHandler:
             ' below relies on.
             If Microsoft.VisualBasic.LCase(Mid(ctl.Name, 1, 3)) = "txt" Then
                 If ctl.Focused Then
-                    Dim txtInput As New TextBox
-                    txtInput = ctl
+                    Dim txtInput As TextBox = ctl
                     If txtInput.SelectedText.Length > 0 Then
                         Clipboard.SetDataObject(txtInput.SelectedText)
                     End If
@@ -236,8 +235,7 @@ ErrorHandler:
             For Each ctl In Controls
                 If Microsoft.VisualBasic.LCase(Mid(ctl.Name, 1, 3)) = "txt" Then
                     If ctl.Focused Then
-                        Dim txtOutput As New TextBox
-                        txtOutput = ctl
+                        Dim txtOutput As TextBox = ctl
                         curString = txtOutput.Text
                         intPos = txtOutput.SelectionStart
                         strPasteValue = Trim(dataObj.GetData(DataFormats.Text, True).ToString())
@@ -263,7 +261,7 @@ ErrorHandler:
         If txtMobile.TextLength > 0 Then
             Dim strNewFormatPhone As String = txtMobile.Text
             strNewFormatPhone = pFormatPhoneNumber(strNewFormatPhone)
-            If txtMobile.Text = CStr(strNewFormatPhone) Then
+            If txtMobile.Text = strNewFormatPhone Then
                 MsgBox("This Phone# is already in a standard format.")
             Else
                 If MsgBox("OK to use this format?" & vbCrLf & strNewFormatPhone, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
