@@ -194,7 +194,7 @@ Public Class Form1
         Next
 
         Using writer As StreamWriter = File.AppendText(Replace(pInboxFilename, "mmInbox.txt", "mmSentM.txt"))
-            writer.WriteLine("{0," & 17 & ":S}{1," & 320 & ":S}", vSentDate, vMessage)
+            writer.WriteLine("{0,17:S}{1,320:S}", vSentDate, vMessage)
         End Using
     End Sub
 

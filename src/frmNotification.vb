@@ -247,7 +247,7 @@ ErrorHandler:
         logOutbox = True
         ' Both fields are right-aligned. The date is always 17 characters wide, and the message is
         ' padded to 320, but longer text is not cut.
-        writer.WriteLine("{0," & 17 & ":S}{1," & 320 & ":S}", vSentDate, vCleanMessage)
+        writer.WriteLine("{0,17:S}{1,320:S}", vSentDate, vCleanMessage)
         writer.Close()
         logOutbox = False
 
@@ -264,7 +264,7 @@ ErrorHandler:
         End If
 
         logSender = True
-        writer2.WriteLine("{0," & 17 & ":s}{1,50:S}", vSentDate, vCompleteName)
+        writer2.WriteLine("{0,17:s}{1,50:S}", vSentDate, vCompleteName)
 
 ' Each writer is closed here only while its flag is set. A failure between open and close still
 ' releases the file, and a writer never opened is never touched.
