@@ -195,10 +195,10 @@ ErrorHandler:
         ' txtRetVal instead of a bool variable
         Me.txtRetVal.Text = True
 
-        Dim t As String
+        Dim vRecipient As String
         ' The recipient is lblMsgReceived, which cmdReply filled with the sender's number. SendTo
         ' is used only as the log name when no Outlook name is found.
-        t = lblMsgReceived.Text
+        vRecipient = lblMsgReceived.Text
 
         Dim vOutboxFilename As String
         Dim vContactsFilename As String
@@ -232,10 +232,10 @@ ErrorHandler:
 
         ' Get the full name and number for the recipient
         Dim vCompleteName As String
-        vCompleteName = PublicVars.pGetOutlookNameAndNumber(t)
+        vCompleteName = PublicVars.pGetOutlookNameAndNumber(vRecipient)
 
         'Construct , send & log
-        sms = New SmsMessage(t, pCleanMessage(vSplitMsg))
+        sms = New SmsMessage(vRecipient, pCleanMessage(vSplitMsg))
 
         sms.Send()
 
@@ -371,16 +371,16 @@ ErrorHandler:
         '   BackColor = BLU
         '   Set form to same color as base control ie Black
         '
-        Dim i As Control
+        Dim ctl As Control
         ' Only direct children of the form are recoloured. Controls without a "CMD" or "BOX" tag
         ' keep their designer colours.
-        For Each i In Me.Controls
-            If i.Tag = "CMD" Then
-                i.BackColor = pBLU
-                i.ForeColor = pBLK
-            ElseIf i.Tag = "BOX" Then
-                i.BackColor = pBLK
-                i.ForeColor = pWHT
+        For Each ctl In Me.Controls
+            If ctl.Tag = "CMD" Then
+                ctl.BackColor = pBLU
+                ctl.ForeColor = pBLK
+            ElseIf ctl.Tag = "BOX" Then
+                ctl.BackColor = pBLK
+                ctl.ForeColor = pWHT
             End If
         Next
         Me.BackColor = pBLK
