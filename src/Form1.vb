@@ -198,8 +198,8 @@ Public Class Form1
         End Using
     End Sub
 
-    Private Sub SMS_ThreadComplete(ByVal SentToNameAndNumber1 As String, ByVal errFlag1 As Boolean)
-        Me.BeginInvoke(New MethodInvoker(Sub() lblStatus.Text = IIf(errFlag1, "Not sent to ", "Sent to ") & SentToNameAndNumber1))
+    Private Sub SMS_ThreadComplete(ByVal SentToNameAndNumber As String, ByVal errFlag As Boolean)
+        Me.BeginInvoke(New MethodInvoker(Sub() lblStatus.Text = IIf(errFlag, "Not sent to ", "Sent to ") & SentToNameAndNumber))
     End Sub
 #End Region
 

@@ -12,7 +12,7 @@ Public Class SMS
     Public SentDateTime As String
     Public KeyLen As String
     Public MyMessage As Microsoft.WindowsMobile.PocketOutlook.SmsMessage
-    Public Event ThreadComplete(ByVal SentToNameAndNumber1 As String, ByVal errFlag1 As Boolean)
+    Public Event ThreadComplete(ByVal SentToNameAndNumber As String, ByVal errFlag As Boolean)
 
 
     Public Sub SendMsgThread()
