@@ -20,7 +20,6 @@ Public Class SMS
         Dim i As Integer
         Dim MySMS As SmsMessage
         Dim SMSLogWriter As StreamWriter = Nothing
-        Dim SMSLogFlag As Boolean = False
 
         MySMS = New SmsMessage(PhoneNumber, Msg)
         Try
@@ -37,7 +36,6 @@ Public Class SMS
             Try
                 ' AppendText creates a missing log; creating it apart let a second thread empty it.
                 SMSLogWriter = File.AppendText(SentNamLog)
-                SMSLogFlag = True
                 ' KeyLen sets the date column width, so it must be integer text; "20" gives
                 ' "{0,20:s}{1,50:S}", right-aligning the date in 20 characters and the name in 50.
                 SMSLogWriter.WriteLine("{0," & KeyLen & ":s}{1,50:S}", SentDateTime, SentToNameAndNumber)
@@ -57,7 +55,6 @@ Public Class SMS
         Try
             ' This is inside a Try because the writer is still Nothing when every attempt failed.
             SMSLogWriter.Close()
-            SMSLogFlag = False
         Catch
         End Try
 
