@@ -3,9 +3,7 @@ Public Class frmCannedReply
 
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        Dim s As Short
-        s = ListBox1.SelectedIndex
-        If s > -1 Then
+        If ListBox1.SelectedIndex > -1 Then
             ' Only these two caller names receive the text; any other caller gets nothing.
             If mCallingForm = "Form1" Then
                 Form1.txtMessage.Text = ListBox1.Items(ListBox1.SelectedIndex)
