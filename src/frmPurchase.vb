@@ -20,8 +20,8 @@ Public Class frmPurchase
     Private Sub lnkEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkEmail.Click
         ' The device code goes in both subject and body; %0A encodes a line break in the mailto
         ' body.
-        Dim sStr2 = "mailto:sales@dorvetro.org?subject=MoblMsg 2.07 DEVID: " + Form1.GetDeviceCode(DeviceID.Get_Device_ID) + "&body=I am interested in purchasing MoblMsg. %0A" + "My DEVID is: " + Form1.GetDeviceCode(DeviceID.Get_Device_ID) + "%0A%0A" + "Thanks!"
-        System.Diagnostics.Process.Start("IExplore.exe", sStr2)
+        Dim sMailto = "mailto:sales@dorvetro.org?subject=MoblMsg 2.07 DEVID: " + Form1.GetDeviceCode(DeviceID.Get_Device_ID) + "&body=I am interested in purchasing MoblMsg. %0A" + "My DEVID is: " + Form1.GetDeviceCode(DeviceID.Get_Device_ID) + "%0A%0A" + "Thanks!"
+        System.Diagnostics.Process.Start("IExplore.exe", sMailto)
     End Sub
 
 
