@@ -4,7 +4,7 @@ Friend Module Device
 
     Private ReadOnly mLock As New Object
 
-    Friend Function Folder(ByVal name As String) As String
+    Friend Function DevicePath(ByVal name As String) As String
         Dim vPath As String = Path.Combine(Path.GetDirectoryName(GetType(Device).Assembly.Location), "device", name)
         Directory.CreateDirectory(Path.GetDirectoryName(vPath))
         Return vPath
@@ -13,7 +13,7 @@ Friend Module Device
     ''' <summary>Appends one line to a file of device/; texts may be sent from several threads.</summary>
     Friend Sub Append(ByVal name As String, ByVal ParamArray fields() As String)
         SyncLock mLock
-            File.AppendAllText(Folder(name), Join(fields, vbTab) & Environment.NewLine)
+            File.AppendAllText(DevicePath(name), Join(fields, vbTab) & Environment.NewLine)
         End SyncLock
     End Sub
 

@@ -37,7 +37,7 @@ Namespace Microsoft.WindowsMobile.PocketOutlook.MessageInterception
         End Sub
 
         Private Sub mPoll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mPoll.Tick
-            Dim vInbox As String = Folder("sms-in")
+            Dim vInbox As String = DevicePath("sms-in")
             Directory.CreateDirectory(vInbox)
             Dim vFiles() As String = Directory.GetFiles(vInbox)
             Array.Sort(vFiles)
@@ -48,8 +48,8 @@ Namespace Microsoft.WindowsMobile.PocketOutlook.MessageInterception
                 vSMS.From = New Recipient(Trim(vLines(0)))
                 vSMS.Received = DateTime.Now
                 If mAction = InterceptionAction.Notify Then
-                    Directory.CreateDirectory(Folder("inbox"))
-                    File.Move(vFile, Path.Combine(Folder("inbox"), Path.GetFileName(vFile) & "." & DateTime.Now.Ticks))
+                    Directory.CreateDirectory(DevicePath("inbox"))
+                    File.Move(vFile, Path.Combine(DevicePath("inbox"), Path.GetFileName(vFile) & "." & DateTime.Now.Ticks))
                 Else
                     File.Delete(vFile)
                 End If
@@ -61,22 +61,22 @@ Namespace Microsoft.WindowsMobile.PocketOutlook.MessageInterception
             mAppId = appId
             Dim vLaunchers As List(Of String) = Launchers()
             vLaunchers.Add(appId & vbTab & filename)
-            File.WriteAllLines(Folder("launchers.txt"), vLaunchers)
+            File.WriteAllLines(DevicePath("launchers.txt"), vLaunchers)
         End Sub
 
         Public Sub DisableApplicationLauncher()
-            File.WriteAllLines(Folder("launchers.txt"), Launchers())
+            File.WriteAllLines(DevicePath("launchers.txt"), Launchers())
         End Sub
 
         Public Shared Function IsApplicationLauncherEnabled(ByVal appId As String) As Boolean
-            Return File.Exists(Folder("launchers.txt")) AndAlso
-                Array.Exists(File.ReadAllLines(Folder("launchers.txt")), Function(l) Split(l, vbTab)(0) = appId)
+            Return File.Exists(DevicePath("launchers.txt")) AndAlso
+                Array.Exists(File.ReadAllLines(DevicePath("launchers.txt")), Function(l) Split(l, vbTab)(0) = appId)
         End Function
 
         ''' <summary>The registrations of every other application id.</summary>
         Private Function Launchers() As List(Of String)
-            If Not File.Exists(Folder("launchers.txt")) Then Return New List(Of String)
-            Return New List(Of String)(File.ReadAllLines(Folder("launchers.txt"))).FindAll(Function(l) Split(l, vbTab)(0) <> mAppId)
+            If Not File.Exists(DevicePath("launchers.txt")) Then Return New List(Of String)
+            Return New List(Of String)(File.ReadAllLines(DevicePath("launchers.txt"))).FindAll(Function(l) Split(l, vbTab)(0) <> mAppId)
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose

@@ -25,8 +25,8 @@ Namespace Microsoft.WindowsMobile.PocketOutlook
         Private ReadOnly mItems As New List(Of Contact)
 
         Friend Sub New()
-            If Not File.Exists(Folder("contacts.txt")) Then Exit Sub
-            For Each vLine As String In File.ReadAllLines(Folder("contacts.txt"))
+            If Not File.Exists(DevicePath("contacts.txt")) Then Exit Sub
+            For Each vLine As String In File.ReadAllLines(DevicePath("contacts.txt"))
                 If Len(Trim(vLine)) > 0 Then
                     Dim f() As String = Split(vLine & New String(CChar(vbTab), 8), vbTab)
                     mItems.Add(New Contact With {.FileAs = f(0), .FirstName = f(1), .LastName = f(2), .MobileTelephoneNumber = f(3), .CompanyName = f(4), .Nickname = f(5), .Email1Address = f(6), .Categories = f(7), .Body = Replace(f(8), "\n", vbCrLf), .Owner = Me})
@@ -53,7 +53,7 @@ Namespace Microsoft.WindowsMobile.PocketOutlook
         End Sub
 
         Friend Sub Save()
-            File.WriteAllLines(Folder("contacts.txt"), mItems.ConvertAll(Function(c) Join(Array.ConvertAll(
+            File.WriteAllLines(DevicePath("contacts.txt"), mItems.ConvertAll(Function(c) Join(Array.ConvertAll(
                 {c.FileAs, c.FirstName, c.LastName, c.MobileTelephoneNumber, c.CompanyName, c.Nickname, c.Email1Address, c.Categories, c.Body},
                 Function(s) Replace(Replace(Replace(s & "", vbCrLf, "\n"), vbLf, "\n"), vbTab, " ")), vbTab)))
         End Sub
